@@ -73,7 +73,7 @@ Public Class frm_FaultLog
             Application.DoEvents()
         End While
         cmdExit.Enabled = True
-        CommMode = CommunicationMode.FaultLogWindow
+        CommMode = OldCommMode
         Me.Hide()
     End Sub
     Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click

@@ -4,6 +4,8 @@ Public Class frm_SerialPortSettings
 
         cboCommPort.Items.Clear()
         cboCommPort.Items.AddRange(System.IO.Ports.SerialPort.GetPortNames())
+        ' Mono lists no COM names and opens "COMn" as that path in the current folder.
+        cboCommPort.Items.AddRange(System.IO.Directory.GetFiles(".", "COM*").Select(Function(f) System.IO.Path.GetFileName(f)).ToArray())
 
     End Sub
 

@@ -260,6 +260,7 @@ Public Module modGlogal
         Next i
 
         UserSettings.Get.DeviceAddress = Daddress
+        UserSettings.Get.Save()
     End Sub
 
     Public Sub ShowInTerminalWindow(ByVal inString As String)
