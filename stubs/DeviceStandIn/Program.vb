@@ -30,6 +30,8 @@ Module Program
     End Sub
     <DllImport("libc", SetLastError:=True)> Private Function tcsetattr(ByVal fd As Integer, ByVal action As Integer, ByVal termios As Byte()) As Integer
     End Function
+    <DllImport("libc")> Private Function getppid() As Integer
+    End Function
     <DllImport("libc", SetLastError:=True)> Private Function symlink(ByVal target As String, ByVal link As String) As Integer
     End Function
 
@@ -66,6 +68,9 @@ Module Program
 
         Dim reader As New Thread(AddressOf ReadMaster) With {.IsBackground = True}
         reader.Start()
+        ' The stand-in ends with the process that started it.
+        Dim parent As Integer = getppid()
+        Dim watch As New Timer(Sub() If getppid() <> parent Then Environment.Exit(0), Nothing, 1000, 1000)
         Dim relay As New Relay(address)
         Do
             relay.Receive(received.Take())

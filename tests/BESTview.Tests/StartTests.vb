@@ -1,0 +1,58 @@
+Imports System.IO.Ports
+Imports Basler.ConfigSettings
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartFillsTheTablesReadsTheSettingsAndOpensThePort()
+        Ui(Sub()
+               Assert.Equal({"300", "600", "1200", "2400", "4800", "9600", "19200"}, CommBaudRate)
+               Assert.Equal("ESC", ControlCodes(27))
+               Assert.Equal(3, CommIndex_ByteFormat)
+               Assert.Equal(" F1= Panel", frmTerminalWindow(0).Value)
+               Assert.Equal("DISPLAY", frmTerminalWindow(0).Tag)
+               Assert.StartsWith("Device Address: None", frmTerminalWindow.Text)
+               Assert.True(frmTerminalWindow.myCommPort.IsOpen)
+               Assert.Equal("COM5", frmTerminalWindow.myCommPort.PortName)
+               Assert.Equal(StopBits.Two, frmTerminalWindow.myCommPort.StopBits)
+               Assert.Equal(CommunicationMode.TerminalWindow, CommMode)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAreSavedToTheFileAndReadBack()
+        Ui(Sub()
+               CommIndex_LinefeedOut = 1
+               SaveUserConfiguration()
+               Assert.Contains("LinefeedOut=ON", File.ReadAllLines(UserSettings.FilePath))
+               CommIndex_LinefeedOut = 0
+               ReadUserConfiguration()
+               Assert.Equal(1, CommIndex_LinefeedOut)
+               CommIndex_LinefeedOut = 0
+               SaveUserConfiguration()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EveryMenuItemOpensItsWindow()
+        Dim windows As New Dictionary(Of String, Func(Of Form)) From {
+            {"mnuCommPort", Function() frmSerialPortSettings}, {"mnuFunctionKeys", Function() frmFunctionKeys},
+            {"mnuDeviceAddress", Function() frmDeviceAddress}, {"mnuFaultLog", Function() frmFaultLog},
+            {"mnuXmodemDownload", Function() frmXmodemDownload}, {"mnuTextEditor", Function() frmTextEditor},
+            {"mnuAbout", Function() frmAbout}, {"mnuTurnPanelOn", Function() frmFrontPanel}}
+        For Each item As KeyValuePair(Of String, Func(Of Form)) In windows
+            BeginUi(Sub() CType(GetType(frm_TerminalWindow).GetProperty(item.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmTerminalWindow), ToolStripMenuItem).PerformClick())
+            Assert.True(WaitFor(Function() item.Value()().Visible), item.Key)
+            If item.Key = "mnuTurnPanelOn" Then
+                Ui(Sub() frmTerminalWindow.mnuTurnPanelOn.PerformClick())
+            ElseIf item.Key = "mnuFaultLog" Then
+                Assert.True(WaitFor(Function() frmFaultLog.cmdUpdate.Enabled), "updated")
+                Ui(Sub() frmFaultLog.cmdExit.PerformClick())
+            Else
+                Ui(Sub() item.Value()().Hide())
+            End If
+            Assert.True(WaitFor(Function() Not item.Value()().Visible), item.Key & " closed")
+        Next
+        Ui(Sub() Assert.Equal(CommunicationMode.TerminalWindow, CommMode))
+    End Sub
+End Class
