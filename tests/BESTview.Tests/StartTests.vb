@@ -35,23 +35,26 @@ Public Class StartTests
 
     <Fact>
     Public Sub EveryMenuItemOpensItsWindow()
-        Dim windows As New Dictionary(Of String, Func(Of Form)) From {
-            {"mnuCommPort", Function() frmSerialPortSettings}, {"mnuFunctionKeys", Function() frmFunctionKeys},
-            {"mnuDeviceAddress", Function() frmDeviceAddress}, {"mnuFaultLog", Function() frmFaultLog},
-            {"mnuXmodemDownload", Function() frmXmodemDownload}, {"mnuTextEditor", Function() frmTextEditor},
-            {"mnuAbout", Function() frmAbout}, {"mnuTurnPanelOn", Function() frmFrontPanel}}
-        For Each item As KeyValuePair(Of String, Func(Of Form)) In windows
-            BeginUi(Sub() CType(GetType(frm_TerminalWindow).GetProperty(item.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmTerminalWindow), ToolStripMenuItem).PerformClick())
-            Assert.True(WaitFor(Function() item.Value()().Visible), item.Key)
-            If item.Key = "mnuTurnPanelOn" Then
+        Dim windows As New Dictionary(Of Func(Of ToolStripMenuItem), Func(Of Form)) From {
+            {Function() frmTerminalWindow.mnuCommPort, Function() frmSerialPortSettings},
+            {Function() frmTerminalWindow.mnuFunctionKeys, Function() frmFunctionKeys},
+            {Function() frmTerminalWindow.mnuDeviceAddress, Function() frmDeviceAddress},
+            {Function() frmTerminalWindow.mnuFaultLog, Function() frmFaultLog},
+            {Function() frmTerminalWindow.mnuXmodemDownload, Function() frmXmodemDownload},
+            {Function() frmTerminalWindow.mnuTextEditor, Function() frmTextEditor},
+            {Function() frmTerminalWindow.mnuAbout, Function() frmAbout},
+            {Function() frmTerminalWindow.mnuTurnPanelOn, Function() frmFrontPanel}}
+        For Each item As KeyValuePair(Of Func(Of ToolStripMenuItem), Func(Of Form)) In windows
+            OpenFromMenu(item.Key, item.Value)
+            If item.Value()() Is frmFrontPanel Then
                 Ui(Sub() frmTerminalWindow.mnuTurnPanelOn.PerformClick())
-            ElseIf item.Key = "mnuFaultLog" Then
-                Assert.True(WaitFor(Function() frmFaultLog.cmdUpdate.Enabled), "updated")
+            ElseIf item.Value()() Is frmFaultLog Then
+                Assert.True(WaitFor(Function() frmFaultLog.cmdUpdate.Enabled))
                 Ui(Sub() frmFaultLog.cmdExit.PerformClick())
             Else
                 Ui(Sub() item.Value()().Hide())
             End If
-            Assert.True(WaitFor(Function() Not item.Value()().Visible), item.Key & " closed")
+            Assert.True(WaitFor(Function() Not item.Value()().Visible))
         Next
         Ui(Sub() Assert.Equal(CommunicationMode.TerminalWindow, CommMode))
     End Sub

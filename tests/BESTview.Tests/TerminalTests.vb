@@ -33,8 +33,7 @@ Public Class TerminalTests
 
     <Fact>
     Public Sub FunctionKeysAreEditedSavedAndSendTheirCommands()
-        BeginUi(Sub() frmTerminalWindow.mnuFunctionKeys.PerformClick())
-        Assert.True(WaitFor(Function() frmFunctionKeys.Visible))
+        OpenFromMenu(Function() frmTerminalWindow.mnuFunctionKeys, Function() frmFunctionKeys)
         Ui(Sub()
                frmFunctionKeys.dgvButtons.Rows(11).Cells(1).Value = "Faults"
                frmFunctionKeys.dgvButtons.Rows(11).Cells(2).Value = "FLOG"
@@ -42,8 +41,7 @@ Public Class TerminalTests
                Assert.Equal("F12= Faults", frmTerminalWindow(11).Value)
                Assert.Contains("FunctionKeys.Command11=FLOG", File.ReadAllLines(UserSettings.FilePath))
            End Sub)
-        ' The main window takes keys again once the dialog has closed.
-        Assert.True(WaitFor(Function() frmTerminalWindow.dgFunctionKeys.Enabled))
+        Assert.True(WaitFor(Function() frmTerminalWindow.Enabled))
         Ui(Sub()
                frmTerminalWindow.CommunicationTextbox.Clear()
                Fire(frmTerminalWindow, "OnKeyDown", New KeyEventArgs(Keys.F12))
@@ -63,8 +61,7 @@ Public Class TerminalTests
                CommPortNumber = 6
                Assert.True(StartCommunications())
            End Sub)
-        BeginUi(Sub() frmTerminalWindow.mnuDeviceAddress.PerformClick())
-        Assert.True(WaitFor(Function() frmDeviceAddress.Visible))
+        OpenFromMenu(Function() frmTerminalWindow.mnuDeviceAddress, Function() frmDeviceAddress)
         Ui(Sub()
                frmDeviceAddress.txtAddress.Text = "7"
                frmDeviceAddress.btnOK.PerformClick()
@@ -88,8 +85,7 @@ Public Class TerminalTests
 
     <Fact>
     Public Sub PortSettingsOkSavesAndReopensThePortAndCancelRestores()
-        BeginUi(Sub() frmTerminalWindow.mnuCommPort.PerformClick())
-        Assert.True(WaitFor(Function() frmSerialPortSettings.Visible))
+        OpenFromMenu(Function() frmTerminalWindow.mnuCommPort, Function() frmSerialPortSettings)
         Ui(Sub()
                frmSerialPortSettings.cboBaud.SelectedIndex = 2
                frmSerialPortSettings.chkRTS.Checked = True
@@ -100,8 +96,7 @@ Public Class TerminalTests
                Assert.True(frmTerminalWindow.myCommPort.IsOpen)
                Assert.Contains("Baudrate=1200", File.ReadAllLines(UserSettings.FilePath))
            End Sub)
-        BeginUi(Sub() frmTerminalWindow.mnuCommPort.PerformClick())
-        Assert.True(WaitFor(Function() frmSerialPortSettings.Visible))
+        OpenFromMenu(Function() frmTerminalWindow.mnuCommPort, Function() frmSerialPortSettings)
         Ui(Sub()
                frmSerialPortSettings.cboBaud.SelectedIndex = 0
                frmSerialPortSettings.btnCancel.PerformClick()

@@ -11,7 +11,7 @@ Imports Basler.ConfigSettings
 ''' boxes are closed as they open, and their texts kept in Messages.
 ''' </summary>
 Public Module TestProgram
-    Public Folder As String
+    Private runFolder As String
     Public ReadOnly Messages As New List(Of String)
     Private window As frm_TerminalWindow
     Private ReadOnly gate As New Object
@@ -21,9 +21,9 @@ Public Module TestProgram
             If window IsNot Nothing Then Return
             ' The settings file must not be the user's: the test command sets XDG_CONFIG_HOME.
             If Environment.GetEnvironmentVariable("XDG_CONFIG_HOME") = "" Then Throw New InvalidOperationException("Run the tests with the README's test command.")
-            Folder = Path.Combine(Environment.GetEnvironmentVariable("XDG_CONFIG_HOME"), "run")
-            Directory.CreateDirectory(Folder)
-            Environment.CurrentDirectory = Folder
+            runFolder = Path.Combine(Environment.GetEnvironmentVariable("XDG_CONFIG_HOME"), "run")
+            Directory.CreateDirectory(runFolder)
+            Environment.CurrentDirectory = runFolder
             Directory.CreateDirectory(Path.GetDirectoryName(UserSettings.FilePath))
             File.WriteAllLines(UserSettings.FilePath, {"Port=5", "Baudrate=19200", "ByteFormat=N,8,2",
                                                        "FunctionKeys.Caption0= F1= Panel", "FunctionKeys.Command0=DISPLAY"})
@@ -45,11 +45,19 @@ Public Module TestProgram
         End SyncLock
     End Sub
 
+    ''' <summary>The folder the program runs in, with its ports and settings.</summary>
+    Public ReadOnly Property Folder As String
+        Get
+            Start()
+            Return runFolder
+        End Get
+    End Property
+
     ''' <summary>Starts a device stand-in that links COM(port) in the tests' folder.</summary>
     Public Sub StartDevice(ByVal port As Integer, ByVal address As String)
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DeviceStandIn.exe")
         Dim info As New ProcessStartInfo("mono", """" & exe & """ " & port & " " & address) With {
-            .WorkingDirectory = Folder, .UseShellExecute = False, .RedirectStandardOutput = True}
+            .WorkingDirectory = runFolder, .UseShellExecute = False, .RedirectStandardOutput = True}
         Process.Start(info).StandardOutput.ReadLine()
     End Sub
 
@@ -63,6 +71,13 @@ Public Module TestProgram
     Public Sub BeginUi(ByVal action As Action)
         Start()
         window.BeginInvoke(action)
+    End Sub
+
+    ''' <summary>Opens a window from the main window's menu, once that takes clicks again.</summary>
+    Public Sub OpenFromMenu(ByVal item As Func(Of ToolStripMenuItem), ByVal opened As Func(Of Form))
+        Assert.True(WaitFor(Function() frmTerminalWindow.Enabled))
+        BeginUi(Sub() item().PerformClick())
+        Assert.True(WaitFor(Function() opened().Visible), item().Text)
     End Sub
 
     ''' <summary>Asks the UI thread until the condition holds or the time is up.</summary>
