@@ -33,8 +33,13 @@ Public Class StartTests
            End Sub)
     End Sub
 
+    ''' <summary>
+    ''' On Mono each window must hold all its controls once shown, and the function-key editor's rows
+    ''' must hold a line of their font: Mono draws a cell's text only where that line fits inside the
+    ''' cell's raised borders (2) and its text margins (3).
+    ''' </summary>
     <Fact>
-    Public Sub EveryMenuItemOpensItsWindow()
+    Public Sub EveryMenuItemOpensItsWindowWithAllItsControlsInside()
         Dim windows As New Dictionary(Of Func(Of ToolStripMenuItem), Func(Of Form)) From {
             {Function() frmTerminalWindow.mnuCommPort, Function() frmSerialPortSettings},
             {Function() frmTerminalWindow.mnuFunctionKeys, Function() frmFunctionKeys},
@@ -46,6 +51,17 @@ Public Class StartTests
             {Function() frmTerminalWindow.mnuTurnPanelOn, Function() frmFrontPanel}}
         For Each item As KeyValuePair(Of Func(Of ToolStripMenuItem), Func(Of Form)) In windows
             OpenFromMenu(item.Key, item.Value)
+            Ui(Sub()
+                   Dim window As Form = item.Value()()
+                   For Each control As Control In window.Controls
+                       Assert.True(window.ClientRectangle.Contains(control.Bounds), window.Name & "." & control.Name)
+                   Next
+                   If window Is frmFunctionKeys Then
+                       For Each row As DataGridViewRow In frmFunctionKeys.dgvButtons.Rows
+                           Assert.InRange(row.Height, frmFunctionKeys.dgvButtons.DefaultCellStyle.Font.Height + 5, Integer.MaxValue)
+                       Next
+                   End If
+               End Sub)
             If item.Value()() Is frmFrontPanel Then
                 Ui(Sub() frmTerminalWindow.mnuTurnPanelOn.PerformClick())
             ElseIf item.Value()() Is frmFaultLog Then
