@@ -17,6 +17,7 @@ Public Class frm_FrontPanel
         Try
             'Only redraw when the LED should change state
             If dgLED.Rows(0).Cells(index).Tag Is Nothing OrElse dgLED.Rows(0).Cells(index).Tag IsNot color Then
+                Dim OldBMP As Image = TryCast(dgLED.Rows(0).Cells(index).Value, Image)
                 dgLED.Rows(0).Cells(index).Value = Nothing 'Clear the bitmap before drawing
                 Dim BMP As Bitmap
                 Dim GR As Graphics
@@ -29,10 +30,12 @@ Public Class frm_FrontPanel
 
 
                 GR.FillEllipse(color, 0, 0, LED_Size, LED_Size)  'Draws The LED
+                GR.Dispose()
 
 
                 dgLED.Rows(0).Cells(index).Value = BMP
                 dgLED.Rows(0).Cells(index).Tag = color
+                If OldBMP IsNot Nothing Then OldBMP.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -40,10 +43,11 @@ Public Class frm_FrontPanel
     End Sub
 
     ''' <summary>
-    ''' This overload never reads or sets Tag, so it always redraws and a later index-based call
-    ''' with the same brush still repaints.
+    ''' This overload never reads Tag, so it always redraws; it sets Tag, so a later index-based
+    ''' call compares with the brush now shown.
     ''' </summary>
     Friend Sub DrawLED(ByVal dgCell As DataGridViewCell, ByVal color As Brush)
+        Dim OldBMP As Image = TryCast(dgCell.Value, Image)
         dgCell.Value = Nothing
         Dim BMP As Bitmap
         Dim GR As Graphics
@@ -54,9 +58,12 @@ Public Class frm_FrontPanel
 
 
         GR.FillEllipse(color, 0, 0, LED_Size, LED_Size)  'Draws The LED
+        GR.Dispose()
 
 
         dgCell.Value = BMP
+        dgCell.Tag = color
+        If OldBMP IsNot Nothing Then OldBMP.Dispose()
     End Sub
 
     Private Sub ProgTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgTimer.Tick

@@ -559,14 +559,17 @@ Public Module modGlogal
             frmFrontPanel.ProgTimer.Enabled = False
             frmFrontPanel.Hide()
 
-            XModemTaskBusy = False
             ProcessDone = True
             DispCounter = 0
             frmXmodemDownload.Hide()
             frmFaultLog.Hide()
 
-            ' Any running transfer is cancelled before the port is closed under it.
+            ' Any running transfer is cancelled, and has ended, before the port is closed under it.
             Call CancelFileTransfer(Nothing)
+            While XModemTaskBusy
+                Threading.Thread.Sleep(50)  ' give up cpu to other threads...
+                Application.DoEvents()
+            End While
 
             Try
                 ' The port is closed before PortName and the other settings change, because

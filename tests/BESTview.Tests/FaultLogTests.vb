@@ -107,5 +107,25 @@ Public Class FaultLogTests
         Assert.True(WaitFor(Function() Not frmXmodemDownload.Visible, 20))
         Assert.Equal(32 * 16, File.ReadAllBytes(Path.Combine(folder, "fault.dat")).Length)
         Ui(AddressOf AssertPortRestored)
+
+        ' Reopening the port cancels a running transfer before it closes the port.
+        SyncLock Messages
+            Messages.Clear()
+        End SyncLock
+        Ui(Sub()
+               StartReceivingFileAsync(Path.Combine(folder, "cancelled.dat"))
+               Threading.Thread.Sleep(10)
+               StartCommunications()
+           End Sub)
+        Assert.True(WaitFor(Function() Not XModemTaskBusy))
+        Assert.True(WaitFor(Function() Messages.Count > 0))
+        SyncLock Messages
+            Assert.Equal({"Cancelled -- user requested"}, Messages.ToArray())
+        End SyncLock
+        Ui(Sub()
+               Assert.True(frmTerminalWindow.myCommPort.IsOpen)
+               AssertPortRestored()
+               Type(vbCr)
+           End Sub)
     End Sub
 End Class

@@ -87,6 +87,13 @@ Public Class FrontPanelTests
                Assert.True(ProcessDone)
                Assert.Equal(0, FrontPanlBufferCount)
                Assert.Equal("", FrontPanlBuffer)
+
+               ' A LED drawn through its cell is drawn again by index in the colour it had before.
+               frmFrontPanel.DrawLED(0, Brushes.Black)
+               frmFrontPanel.DrawLED(frmFrontPanel(0), Brushes.Red)
+               frmFrontPanel.DrawLED(0, Brushes.Black)
+               Dim led As Bitmap = DirectCast(frmFrontPanel(0).Value, Bitmap)
+               Assert.Equal(Color.Black.ToArgb(), led.GetPixel(led.Width \ 2, led.Height \ 2).ToArgb())
            End Sub)
     End Sub
 
