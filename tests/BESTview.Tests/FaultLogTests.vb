@@ -127,5 +127,7 @@ Public Class FaultLogTests
                AssertPortRestored()
                Type(vbCr)
            End Sub)
+        ' The device takes what the receiver sent it for a command it does not know.
+        Assert.True(WaitFor(Function() Terminal().EndsWith(vbLf & "?")), Terminal())
     End Sub
 End Class
