@@ -56,7 +56,7 @@ Public Class frm_XmodemDownload
     End Sub
 
     Private Sub tmrDownload_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrDownload.Tick
-        lblBytes.Text = modGlogal.frmTerminalWindow.myXModem.TotalUserDataBytesReceived.ToString
+        lblBytes.Text = frmTerminalWindow.myXModem.TotalUserDataBytesReceived.ToString
 
         lblStatus.Text = "Receiving..."
         ' DateDiff counts second boundaries crossed, e.g. 10:00:00.9 to 10:00:01.1 shows 1.

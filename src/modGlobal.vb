@@ -4,7 +4,7 @@ Imports System.IO.Ports
 Imports Basler.ConfigSettings
 
 
-Public Module modGlogal
+Public Module modGlobal
 
     Public frmAbout As frm_About
     Public frmFunctionKeys As frm_FunctionKeys
