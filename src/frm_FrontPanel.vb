@@ -69,7 +69,7 @@ Public Class frm_FrontPanel
     Private Sub ProgTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgTimer.Tick
         ' ProgTimer disables itself, so it fires at most once per press, 2000 ms after it starts;
         ' the blue image shows that releasing now will save.
-        FrontPanlTimerExpired = True
+        FrontPanelTimerExpired = True
         ProgTimer.Enabled = False
         btnProgram.ImageKey = "Button_Program_Blue"
     End Sub
@@ -122,14 +122,14 @@ Public Class frm_FrontPanel
         CommMode = CommunicationMode.FrontPanelEmulation  'Just make sure that the mode is set.
         ' The flag is cleared before the timer starts so an earlier long press cannot turn this
         ' press into a save.
-        FrontPanlTimerExpired = False  'Reset the flag for now
+        FrontPanelTimerExpired = False  'Reset the flag for now
         ProgTimer.Enabled = True
     End Sub
 
     Private Sub btnProgram_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnProgram.MouseUp
         ' The timer is stopped before the flag is read so no tick can change it in between.
         ProgTimer.Enabled = False
-        If FrontPanlTimerExpired = True Then
+        If FrontPanelTimerExpired = True Then
             'Expires then we save
             WritePanelCommand(FrontPanelCommand_SAVE)
             ' Every panel command is followed by a display request to refresh the shown lines.

@@ -59,10 +59,10 @@ Public Module modGlobal
     Public CommIndex_RtsCts As Integer
     Public ControlCodes(31) As String   'ControlCodes Lookup table
 
-    Public FrontPanlBuffer As String 'this is where we will store front panel data
-    Public FrontPanlBufferCount As Integer 'keeps track of how many characters have been collected
+    Public FrontPanelBuffer As String 'this is where we will store front panel data
+    Public FrontPanelBufferCount As Integer 'keeps track of how many characters have been collected
     Public FrontPanelUlineCharacter As String 'Holds the value of the resultant ULINE string
-    Public FrontPanlTimerExpired As Boolean
+    Public FrontPanelTimerExpired As Boolean
     Public FrontPanelPromptWait As Boolean
 
     Public Daddress As String
@@ -414,7 +414,7 @@ Public Module modGlobal
     End Sub
 
 
-    Public Sub ShowInFrontPanelEmmulationWindow(ByVal inString As String)
+    Public Sub ShowInFrontPanelEmulationWindow(ByVal inString As String)
         Dim tmpChar As Char
         Dim x As Integer
 
@@ -425,7 +425,7 @@ Public Module modGlobal
                     'Linefeed
                 Case 13
                     'carriage return
-                    Select Case FrontPanlBufferCount
+                    Select Case FrontPanelBufferCount
                         ' A carriage return at counts 0, 16 or 32 keeps the buffer and count, so
                         ' collection continues across those line ends. Any other count except 40
                         ' discards the partial message.
@@ -438,8 +438,8 @@ Public Module modGlobal
                         Case 40
                             'display the results & wait just a bit to draw attention to them
                             With frmFrontPanel
-                                .rtbDisplayLine1.Text = " " & FrontPanlBuffer.Substring(0, 16)
-                                .rtbDisplayLine2.Text = " " & FrontPanlBuffer.Substring(16, 16)
+                                .rtbDisplayLine1.Text = " " & FrontPanelBuffer.Substring(0, 16)
+                                .rtbDisplayLine2.Text = " " & FrontPanelBuffer.Substring(16, 16)
                                 .picBaslerLogo.Focus()
 
                                 Select Case Val(FrontPanelUlineCharacter)
@@ -464,32 +464,32 @@ Public Module modGlobal
                         Case Else
                             'Do ABORT
                             'VERY BIG PROBLEM
-                            FrontPanlBuffer = ""    'cleanup
-                            FrontPanlBufferCount = 0
+                            FrontPanelBuffer = ""    'cleanup
+                            FrontPanelBufferCount = 0
                             ProcessDone = True
                     End Select
                 Case 32 To 127
                     ' A prompt after a displayed panel sets the count to 0, so the Select below
                     ' stores nothing for the prompt character itself.
                     If FrontPanelPromptWait And ((tmpChar = ">") Or (tmpChar = "+")) Then
-                        FrontPanlBuffer = ""    'cleanup
-                        FrontPanlBufferCount = 0
+                        FrontPanelBuffer = ""    'cleanup
+                        FrontPanelBufferCount = 0
                         'clear flags for a clean error state
                         ProcessDone = True
                     Else
-                        FrontPanlBufferCount = FrontPanlBufferCount + 1
+                        FrontPanelBufferCount = FrontPanelBufferCount + 1
                     End If
 
                     ' Count layout of one panel message: characters 1-32 are the two 16-character
                     ' display lines, 33 is the green LED, 34-37 are the red LEDs, 38 is ignored,
                     ' and 39-40 are the two digits of the underline position.
-                    Select Case FrontPanlBufferCount
+                    Select Case FrontPanelBufferCount
                         Case 1 To 32
-                            FrontPanlBuffer = FrontPanlBuffer & tmpChar 'this incoming stream is slooow
+                            FrontPanelBuffer = FrontPanelBuffer & tmpChar 'this incoming stream is slooow
                         Case 33   'these are 'LEDS'
-                            If tmpChar = "1" Then frmFrontPanel.DrawLED((FrontPanlBufferCount - 33), Brushes.LimeGreen) Else frmFrontPanel.DrawLED((FrontPanlBufferCount - 33), Brushes.Gray)
+                            If tmpChar = "1" Then frmFrontPanel.DrawLED((FrontPanelBufferCount - 33), Brushes.LimeGreen) Else frmFrontPanel.DrawLED((FrontPanelBufferCount - 33), Brushes.Gray)
                         Case 34 To 37
-                            If tmpChar = "1" Then frmFrontPanel.DrawLED((FrontPanlBufferCount - 33), Brushes.Red) Else frmFrontPanel.DrawLED((FrontPanlBufferCount - 33), Brushes.Gray)
+                            If tmpChar = "1" Then frmFrontPanel.DrawLED((FrontPanelBufferCount - 33), Brushes.Red) Else frmFrontPanel.DrawLED((FrontPanelBufferCount - 33), Brushes.Gray)
                         Case 38 'nothing
                         Case 39 'Uline position
                             FrontPanelUlineCharacter = tmpChar

@@ -67,14 +67,14 @@ Public Class FrontPanelTests
     <Fact>
     Public Sub APanelMessageFillsTheLinesLedsAndUnderlineAndAnythingElseIsDropped()
         Ui(Sub()
-               FrontPanlBuffer = ""
-               FrontPanlBufferCount = 0
-               ShowInFrontPanelEmmulationWindow("DISPLAY" & vbCrLf)
-               Assert.Equal(0, FrontPanlBufferCount)
+               FrontPanelBuffer = ""
+               FrontPanelBufferCount = 0
+               ShowInFrontPanelEmulationWindow("DISPLAY" & vbCrLf)
+               Assert.Equal(0, FrontPanelBufferCount)
                Assert.True(ProcessDone)
 
                ProcessDone = False
-               ShowInFrontPanelEmmulationWindow("LINE ONE        LINE TWO        10001018" & vbCrLf)
+               ShowInFrontPanelEmulationWindow("LINE ONE        LINE TWO        10001018" & vbCrLf)
                Assert.Equal(" LINE ONE        ", frmFrontPanel.rtbDisplayLine1.Text)
                Assert.Equal(" LINE TWO        ", frmFrontPanel.rtbDisplayLine2.Text)
                Assert.Equal(2, frmFrontPanel.rtbDisplayLine2.SelectionStart)
@@ -83,10 +83,10 @@ Public Class FrontPanelTests
                Assert.Same(Brushes.Red, frmFrontPanel(4).Tag)
                Assert.False(ProcessDone)
 
-               ShowInFrontPanelEmmulationWindow(">")
+               ShowInFrontPanelEmulationWindow(">")
                Assert.True(ProcessDone)
-               Assert.Equal(0, FrontPanlBufferCount)
-               Assert.Equal("", FrontPanlBuffer)
+               Assert.Equal(0, FrontPanelBufferCount)
+               Assert.Equal("", FrontPanelBuffer)
 
                ' A LED drawn through its cell is drawn again by index in the colour it had before.
                frmFrontPanel.DrawLED(0, Brushes.Black)
