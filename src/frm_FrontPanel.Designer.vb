@@ -27,7 +27,7 @@ Partial Class frm_FrontPanel
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.picPanl = New System.Windows.Forms.Panel
+        Me.pnlFrontPanel = New System.Windows.Forms.Panel
         Me.Panel4 = New System.Windows.Forms.Panel
         Me.btnReset = New System.Windows.Forms.Button
         Me.imgListButtons = New System.Windows.Forms.ImageList(Me.components)
@@ -56,7 +56,7 @@ Partial Class frm_FrontPanel
         Me.rtbDisplayLine1 = New System.Windows.Forms.RichTextBox
         Me.ProgTimer = New System.Windows.Forms.Timer(Me.components)
         Me.DispTimer = New System.Windows.Forms.Timer(Me.components)
-        Me.picPanl.SuspendLayout()
+        Me.pnlFrontPanel.SuspendLayout()
         Me.Panel4.SuspendLayout()
         Me.Panel3.SuspendLayout()
         CType(Me.picBaslerLogo, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -65,18 +65,18 @@ Partial Class frm_FrontPanel
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'picPanl
+        'pnlFrontPanel
         '
-        Me.picPanl.BackColor = System.Drawing.Color.White
-        Me.picPanl.Controls.Add(Me.Panel4)
-        Me.picPanl.Controls.Add(Me.Panel3)
-        Me.picPanl.Controls.Add(Me.Panel2)
-        Me.picPanl.Controls.Add(Me.Panel1)
-        Me.picPanl.Location = New System.Drawing.Point(0, 0)
-        Me.picPanl.Name = "picPanl"
-        Me.picPanl.Size = New System.Drawing.Size(719, 230)
-        Me.picPanl.TabIndex = 5
-        Me.picPanl.Visible = False
+        Me.pnlFrontPanel.BackColor = System.Drawing.Color.White
+        Me.pnlFrontPanel.Controls.Add(Me.Panel4)
+        Me.pnlFrontPanel.Controls.Add(Me.Panel3)
+        Me.pnlFrontPanel.Controls.Add(Me.Panel2)
+        Me.pnlFrontPanel.Controls.Add(Me.Panel1)
+        Me.pnlFrontPanel.Location = New System.Drawing.Point(0, 0)
+        Me.pnlFrontPanel.Name = "pnlFrontPanel"
+        Me.pnlFrontPanel.Size = New System.Drawing.Size(719, 230)
+        Me.pnlFrontPanel.TabIndex = 5
+        Me.pnlFrontPanel.Visible = False
         '
         'Panel4
         '
@@ -401,14 +401,14 @@ Partial Class frm_FrontPanel
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(731, 262)
         Me.ControlBox = False
-        Me.Controls.Add(Me.picPanl)
+        Me.Controls.Add(Me.pnlFrontPanel)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frm_FrontPanel"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "BESTVIEW-BPR-32"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
-        Me.picPanl.ResumeLayout(False)
+        Me.pnlFrontPanel.ResumeLayout(False)
         Me.Panel4.ResumeLayout(False)
         Me.Panel3.ResumeLayout(False)
         Me.Panel3.PerformLayout()
@@ -419,7 +419,7 @@ Partial Class frm_FrontPanel
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents picPanl As System.Windows.Forms.Panel
+    Friend WithEvents pnlFrontPanel As System.Windows.Forms.Panel
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel

@@ -403,7 +403,7 @@ Public Module modGlobal
         For x = 0 To 11
             frmTerminalWindow.Item(x).ReadOnly = False
         Next x
-        frmFrontPanel.picPanl.Visible = False
+        frmFrontPanel.pnlFrontPanel.Visible = False
         CommMode = CommunicationMode.TerminalWindow
         frmTerminalWindow.mnuTurnPanelOn.Text = "&Turn Panel On"
         frmFrontPanel.DispTimer.Stop()
@@ -585,7 +585,7 @@ Public Module modGlobal
                 frmTerminalWindow.Item(i).ReadOnly = False
             Next
 
-            frmFrontPanel.picPanl.Visible = False
+            frmFrontPanel.pnlFrontPanel.Visible = False
             CommMode = CommunicationMode.TerminalWindow
             frmTerminalWindow.mnuTurnPanelOn.Text = "&Turn Panel On"
             frmFrontPanel.DispTimer.Stop()
