@@ -1,5 +1,5 @@
 Public Class frm_FrontPanel
-    Default Friend ReadOnly Property cmdUser(ByVal Index As Integer) As DataGridViewCell
+    Default Friend ReadOnly Property LedCell(ByVal Index As Integer) As DataGridViewCell
         Get
             Dim xLocation As Integer
             Dim yLocation As Integer
