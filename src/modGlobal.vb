@@ -696,26 +696,22 @@ Public Module modGlobal
         XmodemTask = Task.Factory.StartNew(
             Sub()
                 'Create a Memorystream
-                Dim vbGrr As MemoryStream
-                vbGrr = New MemoryStream
-                Dim reason As TerminationReasonEnum = Nothing
+                Dim receivedFile As New MemoryStream
+                Dim reason As TerminationReasonEnum
 
                 Try
                     'call the Xmodem file receipt function and stick output in memory stream
-                    reason = frmTerminalWindow.myXModem.Receive(vbGrr)
+                    reason = frmTerminalWindow.myXModem.Receive(receivedFile)
                     Select Case reason
                         Case TerminationReasonEnum.transferred
                             'transferred file  
-                            Dim ByteArray As Byte()
-                            ByteArray = vbGrr.ToArray
+                            Dim ByteArray As Byte() = receivedFile.ToArray
                             ' FileMode.Create overwrites an existing file. A file is written only
                             ' when the transfer completes; every other reason just reports.
                             Dim fs = New FileStream(TransferFilename, FileMode.Create)
                             fs.Write(ByteArray, 0, ByteArray.Length)
-                            ByteArray = Nothing
                             fs.Close()
                             fs.Dispose()
-                            fs = Nothing
 
                         Case TerminationReasonEnum.notificationLost
                             MessageBox.Show("Cancelled -- cancel notification received")
@@ -744,9 +740,8 @@ Public Module modGlobal
                     MessageBox.Show(ex.Message)
 
                 Finally
-                    vbGrr.Close()
-                    vbGrr.Dispose()
-                    vbGrr = Nothing
+                    receivedFile.Close()
+                    receivedFile.Dispose()
 
                 End Try
                 ' return to previous handshake,terminator condition.
