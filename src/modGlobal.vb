@@ -268,7 +268,7 @@ Public Module modGlobal
         Dim x As Integer
 
         For x = 0 To (inString.Length - 1)
-            tmpChar = CChar(inString.Substring(x, 1))
+            tmpChar = inString(x)
             Select Case AscW(tmpChar)
                 Case 13
                     'carriage return
@@ -296,7 +296,7 @@ Public Module modGlobal
         Dim x As Integer
 
         For x = 0 To (inString.Length - 1)
-            tmpChar = CChar(inString.Substring(x, 1))
+            tmpChar = inString(x)
             Select Case AscW(tmpChar)
                 ' '>' and '?' only signal completion. Because this case is tested first, they are
                 ' never added to FLOG_Buffer. LF and other characters outside 32-127 are dropped.
@@ -352,7 +352,7 @@ Public Module modGlobal
         Try
             If OutString.Length > 0 Then
                 For x = 0 To (OutString.Length - 1)
-                    tmpChar = CChar(OutString.Substring(x, 1))
+                    tmpChar = OutString(x)
 
                     Select Case tmpChar
                         Case Chr(13)
@@ -368,7 +368,7 @@ Public Module modGlobal
                         Case ";"c
                             frmTerminalWindow.myCommPort.Write(";" & Daddress)
                         Case Else
-                            frmTerminalWindow.myCommPort.Write((tmpChar).ToString)
+                            frmTerminalWindow.myCommPort.Write(tmpChar.ToString)
                     End Select
                 Next
             End If
@@ -419,7 +419,7 @@ Public Module modGlobal
         Dim x As Integer
 
         For x = 0 To (inString.Length - 1)
-            tmpChar = CChar(inString.Substring(x, 1))
+            tmpChar = inString(x)
             Select Case AscW(tmpChar)
                 Case 10
                     'Linefeed
@@ -505,7 +505,7 @@ Public Module modGlobal
         Dim x As Integer
 
         For x = 0 To (inString.Length - 1)
-            tmpChar = CChar(inString.Substring(x, 1))
+            tmpChar = inString(x)
             Select Case AscW(tmpChar)
                 ' The prompt character is echoed but never buffered.
                 Case 62, 63
