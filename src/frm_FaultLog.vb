@@ -91,7 +91,7 @@ Public Class frm_FaultLog
         CommMode = CommunicationMode.FaultLogWindow
 
         'Clear message sent to Server
-        Call WriteToCommPort(Daddress & "FLOG=0" & Chr(13))
+        Call WriteToCommPort(Daddress & "FLOG=0" & vbCr)
 
         'wait for response from server
         Dim starttime As Date = Now
@@ -197,7 +197,7 @@ Public Class frm_FaultLog
         CommMode = CommunicationMode.FaultLogWindow
 
 
-        Call WriteToCommPort(Daddress & "TRIGGER=Y" & Chr(13))
+        Call WriteToCommPort(Daddress & "TRIGGER=Y" & vbCr)
 
         'wait for result from server
         Dim starttime As Date = Now
@@ -232,7 +232,7 @@ Public Class frm_FaultLog
 
 
         'update device fault list
-        Call WriteToCommPort(Daddress & "FLOG" & Chr(13))
+        Call WriteToCommPort(Daddress & "FLOG" & vbCr)
 
         'wait for result from server
         Dim starttime As Date = Now
@@ -297,7 +297,7 @@ Public Class frm_FaultLog
             FLOG_Destination = FaultLogDestination.DetailsListbox 'set varialbe in modGlobal
             CommMode = CommunicationMode.FaultLogWindow
             ' Requests one record's details, e.g. "FLOG012" for an item starting with "012".
-            Call WriteToCommPort(Daddress & "FLOG" & lstViewFaults.SelectedItem.ToString.Substring(0, 3) & Chr(13))
+            Call WriteToCommPort(Daddress & "FLOG" & lstViewFaults.SelectedItem.ToString.Substring(0, 3) & vbCr)
 
             'wait for result from server
             Dim starttime As Date = Now
@@ -368,10 +368,10 @@ Public Class frm_FaultLog
         'Ask the server to start sending the file. First send a few
         'extra Enters since sometimes it misses one.
         For i As Integer = 1 To 10
-            Call WriteToCommPort(Chr(13))
+            Call WriteToCommPort(vbCr)
             Application.DoEvents()
         Next
-        Call WriteToCommPort(Daddress & DLFilename & Chr(13))
+        Call WriteToCommPort(Daddress & DLFilename & vbCr)
 
         'wait for the server to respond
 

@@ -355,7 +355,7 @@ Public Module modGlobal
                     tmpChar = OutString(x)
 
                     Select Case tmpChar
-                        Case Chr(13)
+                        Case vbCr
                             ' Outgoing carriage returns get a linefeed only when the LinefeedOut
                             ' choice is index 1.
                             If CommIndex_LinefeedOut = 1 Then
