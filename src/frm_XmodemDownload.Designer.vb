@@ -25,10 +25,10 @@ Partial Class frm_XmodemDownload
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm_XmodemDownload))
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.Text1 = New System.Windows.Forms.TextBox()
+        Me.txtFilename = New System.Windows.Forms.TextBox()
         Me.cmdStart = New System.Windows.Forms.Button()
         Me.cmdCancel = New System.Windows.Forms.Button()
-        Me.drvDir = New System.Windows.Forms.Label()
+        Me.lblDirectory = New System.Windows.Forms.Label()
         Me.cmdDir = New System.Windows.Forms.Button()
         Me.pnlDownloadStatus = New System.Windows.Forms.Panel()
         Me.lblStatus = New System.Windows.Forms.Label()
@@ -51,13 +51,13 @@ Partial Class frm_XmodemDownload
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Save COMTRADE File As:"
         '
-        'Text1
+        'txtFilename
         '
-        Me.Text1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Text1.Location = New System.Drawing.Point(3, 26)
-        Me.Text1.Name = "Text1"
-        Me.Text1.Size = New System.Drawing.Size(269, 22)
-        Me.Text1.TabIndex = 1
+        Me.txtFilename.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFilename.Location = New System.Drawing.Point(3, 26)
+        Me.txtFilename.Name = "txtFilename"
+        Me.txtFilename.Size = New System.Drawing.Size(269, 22)
+        Me.txtFilename.TabIndex = 1
         '
         'cmdStart
         '
@@ -79,17 +79,17 @@ Partial Class frm_XmodemDownload
         Me.cmdCancel.Text = "Cancel"
         Me.cmdCancel.UseVisualStyleBackColor = True
         '
-        'drvDir
+        'lblDirectory
         '
-        Me.drvDir.AutoEllipsis = True
-        Me.drvDir.BackColor = System.Drawing.Color.LightGray
-        Me.drvDir.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.drvDir.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.drvDir.Location = New System.Drawing.Point(87, 56)
-        Me.drvDir.Name = "drvDir"
-        Me.drvDir.Size = New System.Drawing.Size(353, 28)
-        Me.drvDir.TabIndex = 14
-        Me.drvDir.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblDirectory.AutoEllipsis = True
+        Me.lblDirectory.BackColor = System.Drawing.Color.LightGray
+        Me.lblDirectory.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblDirectory.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDirectory.Location = New System.Drawing.Point(87, 56)
+        Me.lblDirectory.Name = "lblDirectory"
+        Me.lblDirectory.Size = New System.Drawing.Size(353, 28)
+        Me.lblDirectory.TabIndex = 14
+        Me.lblDirectory.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cmdDir
         '
@@ -195,10 +195,10 @@ Partial Class frm_XmodemDownload
         Me.ControlBox = False
         Me.Controls.Add(Me.pnlDownloadStatus)
         Me.Controls.Add(Me.cmdDir)
-        Me.Controls.Add(Me.drvDir)
+        Me.Controls.Add(Me.lblDirectory)
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdStart)
-        Me.Controls.Add(Me.Text1)
+        Me.Controls.Add(Me.txtFilename)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -212,10 +212,10 @@ Partial Class frm_XmodemDownload
 
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Text1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtFilename As System.Windows.Forms.TextBox
     Friend WithEvents cmdStart As System.Windows.Forms.Button
     Friend WithEvents cmdCancel As System.Windows.Forms.Button
-    Friend WithEvents drvDir As System.Windows.Forms.Label
+    Friend WithEvents lblDirectory As System.Windows.Forms.Label
     Friend WithEvents cmdDir As System.Windows.Forms.Button
     Friend WithEvents pnlDownloadStatus As System.Windows.Forms.Panel
     Friend WithEvents lblStatus As System.Windows.Forms.Label

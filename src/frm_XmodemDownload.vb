@@ -1,12 +1,12 @@
 Public Class frm_XmodemDownload
     Private Sub cmdDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDir.Click
         frmTerminalWindow.myDir.ShowDialog()
-        drvDir.Text = frmTerminalWindow.myDir.SelectedPath
+        lblDirectory.Text = frmTerminalWindow.myDir.SelectedPath
     End Sub
 
     Private Sub BE1_Xmdm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Me.cmdStart.Enabled = True
-        Me.drvDir.Text = frmTerminalWindow.myDir.SelectedPath
+        Me.lblDirectory.Text = frmTerminalWindow.myDir.SelectedPath
         Me.lblBytes.Text = "0"
         Me.lblSeconds.Text = "0"
         Me.lblStatus.Text = "Waiting to start Receiving..."
@@ -21,7 +21,7 @@ Public Class frm_XmodemDownload
         lblStatus.Text = "Waiting on Device..."
         tmrDownload.Stop()
 
-        Dim destFileName As String = IO.Path.Combine(drvDir.Text, Text1.Text)
+        Dim destFileName As String = IO.Path.Combine(lblDirectory.Text, txtFilename.Text)
 
         ' Tick reads this start time, so it must be set before the timer starts.
         tmrDownload.Tag = Now()

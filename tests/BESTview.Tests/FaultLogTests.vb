@@ -100,8 +100,8 @@ Public Class FaultLogTests
 
         OpenFromMenu(Function() frmTerminalWindow.mnuXmodemDownload, Function() frmXmodemDownload)
         Ui(Sub()
-               Assert.Equal(folder, frmXmodemDownload.drvDir.Text)
-               frmXmodemDownload.Text1.Text = "fault.dat"
+               Assert.Equal(folder, frmXmodemDownload.lblDirectory.Text)
+               frmXmodemDownload.txtFilename.Text = "fault.dat"
            End Sub)
         BeginUi(Sub() frmXmodemDownload.cmdStart.PerformClick())
         Assert.True(WaitFor(Function() Not frmXmodemDownload.Visible, 20))
