@@ -195,14 +195,7 @@ Public Module modGlobal
 
         Daddress = UserSettings.Get.DeviceAddress
 
-        Dim xx As String
-        If Daddress = "" Then
-            xx = "None"
-        Else
-            xx = Daddress
-        End If
-
-        frmTerminalWindow.Text = "Device Address: " & xx
+        frmTerminalWindow.Text = "Device Address: " & If(Daddress = "", "None", Daddress)
 
     End Sub
 
