@@ -95,7 +95,7 @@ Public Module modGlobal
 
     Public Sub ReadUserConfiguration()
 
-        Dim FT As String
+        Dim setting As String
         Dim Fkey As UserSettings.FunctionKeysClass
         Dim i As Integer
         Dim j As Integer
@@ -103,71 +103,71 @@ Public Module modGlobal
 
         Fkey = UserSettings.Get.FunctionKeys
         'Comm Port Parameters
-        FT = UserSettings.Get.Communications.Port.ToString()
+        setting = UserSettings.Get.Communications.Port.ToString()
         ' Val returns 0 for non-numeric text, which would give port name "COM0".
-        CommPortNumber = Val(FT)
+        CommPortNumber = Val(setting)
 
-        FT = UserSettings.Get.Communications.Baudrate.ToString()
+        setting = UserSettings.Get.Communications.Baudrate.ToString()
         ' When nothing matches, the index keeps its previous value. With duplicate entries, the
         ' last match wins.
         For i = 0 To 6
-            If FT = CommBaudRate(i) Then CommIndex_BaudRate = i
+            If setting = CommBaudRate(i) Then CommIndex_BaudRate = i
         Next i
 
-        FT = UserSettings.Get.Communications.ByteFormat
+        setting = UserSettings.Get.Communications.ByteFormat
         For i = 0 To 6
-            If FT = CommByteFormat(i) Then CommIndex_ByteFormat = i
+            If setting = CommByteFormat(i) Then CommIndex_ByteFormat = i
         Next i
 
-        FT = UserSettings.Get.Communications.Duplex
+        setting = UserSettings.Get.Communications.Duplex
         For i = 0 To 1
-            If FT = CommDuplexMode(i) Then CommIndex_DuplexMode = i
+            If setting = CommDuplexMode(i) Then CommIndex_DuplexMode = i
         Next i
-        FT = UserSettings.Get.Communications.LinefeedIn
+        setting = UserSettings.Get.Communications.LinefeedIn
         For i = 0 To 1
-            If FT = CommLineFeedIn(i) Then CommIndex_LinefeedIn = i
+            If setting = CommLineFeedIn(i) Then CommIndex_LinefeedIn = i
         Next i
-        FT = UserSettings.Get.Communications.LinefeedOut
+        setting = UserSettings.Get.Communications.LinefeedOut
         For i = 0 To 1
-            If FT = CommLineFeedOut(i) Then CommIndex_LinefeedOut = i
+            If setting = CommLineFeedOut(i) Then CommIndex_LinefeedOut = i
         Next i
-        FT = UserSettings.Get.Communications.XonXoff
+        setting = UserSettings.Get.Communications.XonXoff
         For i = 0 To 1
-            If FT = CommXonXoff(i) Then CommIndex_XonXoff = i
+            If setting = CommXonXoff(i) Then CommIndex_XonXoff = i
         Next i
-        FT = UserSettings.Get.Communications.RtsCts
+        setting = UserSettings.Get.Communications.RtsCts
         For i = 0 To 1
-            If FT = CommRtsCts(i) Then CommIndex_RtsCts = i
+            If setting = CommRtsCts(i) Then CommIndex_RtsCts = i
         Next i
 
         ConnectionType = "DIRECT"
 
         'Load AnalogChannels Array
-        FT = "=" & UserSettings.Get.AnalogChannels
+        setting = "=" & UserSettings.Get.AnalogChannels
         i = 0
         ' The "=" prefix makes the first value parse like every later one. k always points at the
         ' separator before a value, and Val stops at the next comma. For "3,5" the text is "=3,5":
         ' entry 1 is 3, j=3, entry 2 is 5, then j=0 ends the loop.
-        k = InStr(1, FT, "=") 'start at beginning of string
+        k = InStr(1, setting, "=") 'start at beginning of string
         ' An empty setting gives "=" of length 1, so no entries are read and gbl_AComboIndex is
         ' left unchanged. Entries start at index 1, and index 0 is never filled.
-        Do While k > 0 And FT.Length > 1
+        Do While k > 0 And setting.Length > 1
             i = i + 1
             ReDim Preserve gbl_AComboIndex(i)
-            j = InStr(k + 1, FT, ",")
-            gbl_AComboIndex(i) = Val(Mid$(FT, k + 1))
+            j = InStr(k + 1, setting, ",")
+            gbl_AComboIndex(i) = Val(Mid$(setting, k + 1))
             k = j
         Loop
 
         'Load DigitalChannels Array
-        FT = "=" & UserSettings.Get.DigitalChannels
+        setting = "=" & UserSettings.Get.DigitalChannels
         i = 0
-        k = InStr(1, FT, "=") 'start at beginning of string
-        Do While k > 0 And FT.Length > 1
+        k = InStr(1, setting, "=") 'start at beginning of string
+        Do While k > 0 And setting.Length > 1
             i = i + 1
             ReDim Preserve gbl_DComboIndex(i)
-            j = InStr(k + 1, FT, ",")
-            gbl_DComboIndex(i) = Val(Mid$(FT, k + 1))
+            j = InStr(k + 1, setting, ",")
+            gbl_DComboIndex(i) = Val(Mid$(setting, k + 1))
             k = j
         Loop
 
