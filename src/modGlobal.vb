@@ -545,7 +545,6 @@ Public Module modGlobal
 
     Public Function StartCommunications() As Boolean
         Dim myBreakapartArray As String()
-        Dim myfieldSeparators(0) As Char
 
         Try
             frmFrontPanel.DispTimer.Enabled = False
@@ -586,11 +585,10 @@ Public Module modGlobal
             frmTerminalWindow.CommunicationTextbox.Focus()
 
 
-            myfieldSeparators(0) = ","c
             ' The byte format is "parity,databits,stopbits", for example "N,8,1" gives no parity,
             ' 8 data bits and one stop bit. An unknown parity letter leaves the port's previous
             ' parity unchanged.
-            myBreakapartArray = CommByteFormat(CommIndex_ByteFormat).Split(myfieldSeparators)
+            myBreakapartArray = CommByteFormat(CommIndex_ByteFormat).Split(","c)
 
             With frmTerminalWindow
                 Select Case myBreakapartArray(0)
