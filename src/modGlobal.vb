@@ -174,9 +174,9 @@ Public Module modGlobal
         'Function Key Captions
         Dim ky As String = ""
         For i = 0 To 11
-            ky = "Command" & Format(i, "")
+            ky = "Command" & i.ToString
             ' Missing Command and Caption keys are added as empty strings, so all twelve pairs
-            ' exist afterwards. Format(i, "") gives "0" to "11".
+            ' exist afterwards, from "0" to "11".
             If Fkey.ContainsKey(ky) Then
                 frmTerminalWindow.Item(i).Tag = Fkey(ky)
             Else
@@ -184,7 +184,7 @@ Public Module modGlobal
                 frmTerminalWindow.Item(i).Tag = ""
             End If
 
-            ky = "Caption" & Format(i, "")
+            ky = "Caption" & i.ToString
             If Fkey.ContainsKey(ky) Then
                 frmTerminalWindow.Item(i).Value = Fkey(ky)
             Else
@@ -248,8 +248,8 @@ Public Module modGlobal
             ' fail on save.
             If frmTerminalWindow(i).Value Is Nothing Then frmTerminalWindow(i).Value = ""
             If frmTerminalWindow(i).Tag Is Nothing Then frmTerminalWindow(i).Tag = ""
-            UserSettings.Get.FunctionKeys.Item("Caption" & Format(i, "")) = frmTerminalWindow(i).Value.ToString()
-            UserSettings.Get.FunctionKeys.Item("Command" & Format(i, "")) = frmTerminalWindow(i).Tag.ToString()
+            UserSettings.Get.FunctionKeys.Item("Caption" & i.ToString) = frmTerminalWindow(i).Value.ToString()
+            UserSettings.Get.FunctionKeys.Item("Command" & i.ToString) = frmTerminalWindow(i).Tag.ToString()
         Next i
 
         UserSettings.Get.DeviceAddress = Daddress
