@@ -39,7 +39,6 @@ Public Class frm_FunctionKeys
             If cell.Tag Is Nothing Then cell.Tag = ""
         Next i
 
-        Dim s As String = "UserCommand"
         Dim FK As UserSettings.FunctionKeysClass = UserSettings.Get.FunctionKeys
         Dim ky As String = ""
         For i = 0 To 11
